@@ -1,6 +1,8 @@
 using System.Runtime.InteropServices;
 using System.Windows.Forms;
 using AxHost = System.Windows.Forms.AxHost;
+using AxDownloadXFreeLib;
+using DownloadXProLib = DownloadXFreeLib;
 
 namespace AxDownloadXProLib
 {

@@ -113,6 +113,62 @@ namespace DownloadXFreeLib
         [System.Runtime.InteropServices.DispIdAttribute(27)]
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         int GetProgressBar([System.Runtime.InteropServices.In()] short field);
+        
+        /// <summary>
+        /// The properties follow the methods, in the slots after GetProgressBar.
+        /// </summary>
+        [System.Runtime.InteropServices.DispIdAttribute(-501)]
+        [System.Runtime.InteropServices.ComAliasName("stdole.OLE_COLOR")]
+        uint BackColor { get; set; }
+        
+        [System.Runtime.InteropServices.DispIdAttribute(-512)]
+        [System.Runtime.InteropServices.ComAliasName("stdole.IFontDisp")]
+        stdole.IFontDisp Font { get; set; }
+        
+        [System.Runtime.InteropServices.DispIdAttribute(-514)]
+        bool Enabled { get; set; }
+        
+        [System.Runtime.InteropServices.DispIdAttribute(-515)]
+        [System.Runtime.InteropServices.ComAliasName("stdole.OLE_HANDLE")]
+        int Window { get; }
+        
+        [System.Runtime.InteropServices.DispIdAttribute(30)]
+        string Columns { get; set; }
+        
+        [System.Runtime.InteropServices.DispIdAttribute(28)]
+        [System.Runtime.InteropServices.ComAliasName("stdole.OLE_COLOR")]
+        uint ColumnsForeColor { get; set; }
+        
+        [System.Runtime.InteropServices.DispIdAttribute(29)]
+        [System.Runtime.InteropServices.ComAliasName("stdole.OLE_COLOR")]
+        uint ColumnsBackColor { get; set; }
+        
+        [System.Runtime.InteropServices.DispIdAttribute(6)]
+        bool CommonSaveFolder { get; set; }
+        
+        [System.Runtime.InteropServices.DispIdAttribute(9)]
+        string DownloadSessionTempSubfolder { get; set; }
+        
+        [System.Runtime.InteropServices.DispIdAttribute(31)]
+        int ReceiveBufferSize { get; set; }
+        
+        [System.Runtime.InteropServices.DispIdAttribute(10)]
+        int MinFileSegmentSize { get; set; }
+        
+        [System.Runtime.InteropServices.DispIdAttribute(11)]
+        int ConcurrentDownloadFileCount { get; set; }
+        
+        [System.Runtime.InteropServices.DispIdAttribute(12)]
+        bool AutoRemoveCompletedFiles { get; set; }
+        
+        [System.Runtime.InteropServices.DispIdAttribute(13)]
+        int ConnectionTimeout { get; set; }
+        
+        [System.Runtime.InteropServices.DispIdAttribute(14)]
+        int RetryWait { get; set; }
+        
+        [System.Runtime.InteropServices.DispIdAttribute(15)]
+        int RetryCount { get; set; }
     }
     
     /// <summary>
@@ -194,6 +250,40 @@ namespace DownloadXFreeLib
     
     [System.Runtime.InteropServices.ComVisibleAttribute(false)]
     public delegate void _IDownloadXEvents_OnFileDownloadResumeEventHandler([System.Runtime.InteropServices.In()] [System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)] string url, [System.Runtime.InteropServices.In()] int fileId, [System.Runtime.InteropServices.In()] [System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)] string tempDownloadFile);
+    
+    /// <summary>
+    /// The events of _IDownloadXEvents as .NET events; the event provider turns each add and remove
+    /// into Advise and Unadvise on the control's connection point.
+    /// </summary>
+    [System.Runtime.InteropServices.ComEventInterface(typeof(_IDownloadXEvents), typeof(_IDownloadXEvents_EventProvider))]
+    [System.Runtime.InteropServices.ComVisibleAttribute(false)]
+    [System.Runtime.InteropServices.TypeLibType(((short)(16)))]
+    public interface _IDownloadXEvents_Event
+    {
+        event _IDownloadXEvents_OnGetFileSizeLastModifiedEventHandler OnGetFileSizeLastModified;
+        
+        event _IDownloadXEvents_OnDownloadCompleteEventHandler OnDownloadComplete;
+        
+        event _IDownloadXEvents_OnFileDownloadCompleteEventHandler OnFileDownloadComplete;
+        
+        event _IDownloadXEvents_OnFileDownloadProgressEventHandler OnFileDownloadProgress;
+        
+        event _IDownloadXEvents_OnFileSegmentDownloadProgressEventHandler OnFileSegmentDownloadProgress;
+        
+        event _IDownloadXEvents_OnFileDownloadStartEventHandler OnFileDownloadStart;
+        
+        event _IDownloadXEvents_OnFileDownloadResumeEventHandler OnFileDownloadResume;
+    }
+    
+    /// <summary>
+    /// The coclass interface: creating it creates DownloadXClass.
+    /// </summary>
+    [System.Runtime.InteropServices.ComImport()]
+    [System.Runtime.InteropServices.Guid("3AA6EB5C-26F1-4B7F-A6FD-8CF4CBC60E1D")]
+    [System.Runtime.InteropServices.CoClass(typeof(DownloadXClass))]
+    public interface DownloadX : IDownloadX, _IDownloadXEvents_Event
+    {
+    }
 }
 
 

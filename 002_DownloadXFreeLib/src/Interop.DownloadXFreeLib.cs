@@ -631,6 +631,49 @@ namespace DownloadXFreeLib
             }
         }
 
+        // The interface's events, each through the add_ and remove_ methods above.
+        event _IDownloadXEvents_OnGetFileSizeLastModifiedEventHandler _IDownloadXEvents_Event.OnGetFileSizeLastModified
+        {
+            add { add_OnGetFileSizeLastModified(value); }
+            remove { remove_OnGetFileSizeLastModified(value); }
+        }
+
+        event _IDownloadXEvents_OnDownloadCompleteEventHandler _IDownloadXEvents_Event.OnDownloadComplete
+        {
+            add { add_OnDownloadComplete(value); }
+            remove { remove_OnDownloadComplete(value); }
+        }
+
+        event _IDownloadXEvents_OnFileDownloadCompleteEventHandler _IDownloadXEvents_Event.OnFileDownloadComplete
+        {
+            add { add_OnFileDownloadComplete(value); }
+            remove { remove_OnFileDownloadComplete(value); }
+        }
+
+        event _IDownloadXEvents_OnFileDownloadProgressEventHandler _IDownloadXEvents_Event.OnFileDownloadProgress
+        {
+            add { add_OnFileDownloadProgress(value); }
+            remove { remove_OnFileDownloadProgress(value); }
+        }
+
+        event _IDownloadXEvents_OnFileSegmentDownloadProgressEventHandler _IDownloadXEvents_Event.OnFileSegmentDownloadProgress
+        {
+            add { add_OnFileSegmentDownloadProgress(value); }
+            remove { remove_OnFileSegmentDownloadProgress(value); }
+        }
+
+        event _IDownloadXEvents_OnFileDownloadStartEventHandler _IDownloadXEvents_Event.OnFileDownloadStart
+        {
+            add { add_OnFileDownloadStart(value); }
+            remove { remove_OnFileDownloadStart(value); }
+        }
+
+        event _IDownloadXEvents_OnFileDownloadResumeEventHandler _IDownloadXEvents_Event.OnFileDownloadResume
+        {
+            add { add_OnFileDownloadResume(value); }
+            remove { remove_OnFileDownloadResume(value); }
+        }
+
         /// <summary>
         /// rcw must implement IConnectionPointContainer, or the cast throws InvalidCastException.
         /// No connection point is looked up until the first handler is added.
@@ -753,5 +796,72 @@ namespace DownloadXFreeLib
         [DispId(27)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern int GetProgressBar([In]short field);
+
+        [DispId(-501)]
+        [ComAliasName("stdole.OLE_COLOR")]
+        public virtual extern uint BackColor { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        [DispId(-512)]
+        [ComAliasName("stdole.IFontDisp")]
+        public virtual extern IFontDisp Font { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        [DispId(-514)]
+        public virtual extern bool Enabled { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        [DispId(-515)]
+        [ComAliasName("stdole.OLE_HANDLE")]
+        public virtual extern int Window { [MethodImpl(MethodImplOptions.InternalCall)] get; }
+
+        [DispId(30)]
+        public virtual extern string Columns { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        [DispId(28)]
+        [ComAliasName("stdole.OLE_COLOR")]
+        public virtual extern uint ColumnsForeColor { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        [DispId(29)]
+        [ComAliasName("stdole.OLE_COLOR")]
+        public virtual extern uint ColumnsBackColor { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        [DispId(6)]
+        public virtual extern bool CommonSaveFolder { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        [DispId(9)]
+        public virtual extern string DownloadSessionTempSubfolder { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        [DispId(31)]
+        public virtual extern int ReceiveBufferSize { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        [DispId(10)]
+        public virtual extern int MinFileSegmentSize { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        [DispId(11)]
+        public virtual extern int ConcurrentDownloadFileCount { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        [DispId(12)]
+        public virtual extern bool AutoRemoveCompletedFiles { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        [DispId(13)]
+        public virtual extern int ConnectionTimeout { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        [DispId(14)]
+        public virtual extern int RetryWait { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        [DispId(15)]
+        public virtual extern int RetryCount { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        public virtual extern event _IDownloadXEvents_OnGetFileSizeLastModifiedEventHandler OnGetFileSizeLastModified;
+
+        public virtual extern event _IDownloadXEvents_OnDownloadCompleteEventHandler OnDownloadComplete;
+
+        public virtual extern event _IDownloadXEvents_OnFileDownloadCompleteEventHandler OnFileDownloadComplete;
+
+        public virtual extern event _IDownloadXEvents_OnFileDownloadProgressEventHandler OnFileDownloadProgress;
+
+        public virtual extern event _IDownloadXEvents_OnFileSegmentDownloadProgressEventHandler OnFileSegmentDownloadProgress;
+
+        public virtual extern event _IDownloadXEvents_OnFileDownloadStartEventHandler OnFileDownloadStart;
+
+        public virtual extern event _IDownloadXEvents_OnFileDownloadResumeEventHandler OnFileDownloadResume;
     }
 }

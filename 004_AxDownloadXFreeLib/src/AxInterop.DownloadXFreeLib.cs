@@ -13,7 +13,7 @@ namespace AxDownloadXFreeLib {
     [DefaultEvent("OnGetFileSizeLastModified")]
     [AxHost.ClsidAttribute("{d0692779-6398-4409-a219-89318ad8f254}")]
     [DesignTimeVisibleAttribute(true)]
-    public class AxDownloadX : System.Windows.Forms.AxHost {
+    public class AxDownloadX : AxHost {
         /// <summary>
         /// Null until AttachInterfaces succeeds; every member checks it before calling into the
         /// control.
