@@ -544,6 +544,8 @@ namespace DownloadXFreeLib
         {
             HttpWebRequest request = (HttpWebRequest)WebRequest.Create(f.Uri);
             request.Timeout = request.ReadWriteTimeout = ConnectionTimeout * 1000;
+            // The segments of all files go at once, past the default of two connections a server.
+            request.ServicePoint.ConnectionLimit = int.MaxValue;
             if (!string.IsNullOrEmpty(f.Referer))
                 request.Referer = f.Referer;
             if (!string.IsNullOrEmpty(f.UserName))
