@@ -376,7 +376,8 @@ namespace DownloadXFreeLib
                         f = queue.Dequeue();
                     }
                     string error = Fetch(f, resume);
-                    result &= error == null;
+                    if (error != null)
+                        result = false;
                     FileItem done = f;
                     Post(() =>
                     {

@@ -1,4 +1,3 @@
-using System;
 using System.Collections.Generic;
 using System.IO;
 using DownloadXFreeDemo_CSharp;
@@ -7,24 +6,11 @@ using Xunit;
 
 namespace DownloadXFreeDemoCSharp.Tests
 {
-    public class DownloadTests : IDisposable
+    public class DownloadTests : DownloadFixture
     {
-        private readonly FileServer server = new FileServer();
-        private readonly DemoWindow w = new DemoWindow(new Form1());
-        private static readonly string Session = Path.Combine(Path.GetTempPath(), "session-9F0345E1-BE85-4734-8B09-B018469BFA11");
-
         public DownloadTests()
+            : base(new Form1())
         {
-            if (Directory.Exists(Session))
-                Directory.Delete(Session, true);
-        }
-
-        public void Dispose()
-        {
-            w.Dispose();
-            server.Dispose();
-            foreach (string name in server.Files.Keys)
-                File.Delete(name);
         }
 
         [Fact]

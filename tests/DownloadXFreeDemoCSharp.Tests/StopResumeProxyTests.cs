@@ -8,38 +8,11 @@ using Xunit;
 
 namespace DownloadXFreeDemoCSharp.Tests
 {
-    public class StopResumeProxyTests : IDisposable
+    public class StopResumeProxyTests : DownloadFixture
     {
-        private readonly FileServer server = new FileServer();
-        private readonly DemoWindow w = new DemoWindow(new Form1());
-        private static readonly string Session = Path.Combine(Path.GetTempPath(), "session-9F0345E1-BE85-4734-8B09-B018469BFA11");
-
         public StopResumeProxyTests()
+            : base(new Form1())
         {
-            if (Directory.Exists(Session))
-                Directory.Delete(Session, true);
-        }
-
-        public void Dispose()
-        {
-            w.Dispose();
-            server.Dispose();
-            foreach (string name in server.Files.Keys)
-                File.Delete(name);
-        }
-
-        /// <summary>Starts a slow download of s.bin and stops it once bytes arrive.</summary>
-        private byte[] DownloadAndStop()
-        {
-            byte[] data = server.Add("s.bin", 300000);
-            server.DelayPerKilobyte = 20;
-            bool started = false;
-            w.DownloadX.OnFileDownloadStart += (s, e) => started = true;
-            w.AddFile(server.Url("s.bin"));
-            w.Click("btnDownload");
-            Assert.True(w.WaitFor(() => started && Enumerable.Range(0, 3).All(i => w.DownloadX.GetFileSegmentInfo(0, i, 1) != "0")));
-            w.Click("btnStopDownload");
-            return data;
         }
 
         [Fact]

@@ -1,20 +1,8 @@
 Public Class DownloadTests
-  Implements IDisposable
-
-  Private ReadOnly server As New FileServer()
-  Private ReadOnly w As New DemoWindow(New Form1())
-  Private Shared ReadOnly Session As String = Path.Combine(Path.GetTempPath(), "session-9F0345E1-BE85-4734-8B09-B018469BFA11")
+  Inherits DownloadFixture
 
   Public Sub New()
-    If Directory.Exists(Session) Then Directory.Delete(Session, True)
-  End Sub
-
-  Public Sub Dispose() Implements IDisposable.Dispose
-    w.Dispose()
-    server.Dispose()
-    For Each name As String In server.Files.Keys
-      File.Delete(name)
-    Next
+    MyBase.New(New Form1())
   End Sub
 
   <Fact>
@@ -51,19 +39,6 @@ Public Class DownloadTests
     Assert.StartsWith("Download failed with the following errors:", message)
     Assert.Contains("missing.bin --> ", message)
   End Sub
-
-  ''' <summary>Starts a slow download of s.bin and stops it once every segment has bytes.</summary>
-  Private Function DownloadAndStop() As Byte()
-    Dim data As Byte() = server.Add("s.bin", 300000)
-    server.DelayPerKilobyte = 20
-    Dim started As Boolean = False
-    AddHandler w.DownloadX.OnFileDownloadStart, Sub(s, e) started = True
-    w.AddFile(server.Url("s.bin"))
-    w.Click("btnDownload")
-    Assert.True(w.WaitFor(Function() started AndAlso Enumerable.Range(0, 3).All(Function(i) w.DownloadX.GetFileSegmentInfo(0, i, 1) <> "0")))
-    w.Click("btnStopDownload")
-    Return data
-  End Function
 
   <Fact>
   Public Sub StopDownloadStopsAndKeepsThePartFiles()
