@@ -491,6 +491,7 @@ namespace DownloadXFreeLib
                     bool final = stopping || attempt >= RetryCount || web != null && web.Status == WebExceptionStatus.ProtocolError;
                     if (final)
                     {
+                        Report(f, i, true);
                         lock (f)
                             f.Error = f.Error ?? (stopping ? Stopped : e.Message);
                         return;
