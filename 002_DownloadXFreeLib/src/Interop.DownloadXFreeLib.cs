@@ -684,10 +684,29 @@ namespace DownloadXFreeLib
         }
 
         /// <summary>
-        /// Only suppresses finalization. Sinks stay connected until their handlers are removed.
+        /// Unadvises every sink that is still connected and releases the connection point, as the
+        /// last remove does. A later add finds a fresh connection point.
         /// </summary>
         public void Dispose()
         {
+            Monitor.Enter(this);
+            try
+            {
+                if (m_ConnectionPoint != null)
+                {
+                    foreach (_IDownloadXEvents_SinkHelper helper in m_aEventSinkHelpers)
+                    {
+                        m_ConnectionPoint.Unadvise(helper.m_dwCookie);
+                    }
+                    Marshal.ReleaseComObject(m_ConnectionPoint);
+                    m_ConnectionPoint = null;
+                    m_aEventSinkHelpers = null;
+                }
+            }
+            finally
+            {
+                Monitor.Exit(this);
+            }
             GC.SuppressFinalize(this);
         }
     }
