@@ -64,38 +64,38 @@ namespace DownloadXFreeLib
             }
         }
 
-        public void OnFileDownloadProgress(int fileId, int segmentIndex, int downloadedSize, int uploadedSize, int speed, int estimion, double percent)
+        public void OnFileDownloadProgress(int fileId, int fileSize, int downloadedSize, int downloadedTime, int remainSize, int remainTime, double rate)
         {
             if (m_OnFileDownloadProgressDelegate != null)
             {
-                m_OnFileDownloadProgressDelegate(fileId, segmentIndex, downloadedSize, uploadedSize, speed, estimion, percent);
+                m_OnFileDownloadProgressDelegate(fileId, fileSize, downloadedSize, downloadedTime, remainSize, remainTime, rate);
                 return;
             }
         }
 
-        public void OnFileSegmentDownloadProgress(int fileId, int segmentIndex, int downloadedSize, int uploadedSize, int speed)
+        public void OnFileSegmentDownloadProgress(int fileId, int segmentIndex, int segmentSize, int segmentDownloadedSize, int segmentRemainSize)
         {
             if (m_OnFileSegmentDownloadProgressDelegate != null)
             {
-                m_OnFileSegmentDownloadProgressDelegate(fileId, segmentIndex, downloadedSize, uploadedSize, speed);
+                m_OnFileSegmentDownloadProgressDelegate(fileId, segmentIndex, segmentSize, segmentDownloadedSize, segmentRemainSize);
                 return;
             }
         }
 
-        public void OnFileDownloadStart(int fileId, int if1, int if2)
+        public void OnFileDownloadStart(int fileId, int fileSize, int segmentCount)
         {
             if (m_OnFileDownloadStartDelegate != null)
             {
-                m_OnFileDownloadStartDelegate(fileId, if1, if2);
+                m_OnFileDownloadStartDelegate(fileId, fileSize, segmentCount);
                 return;
             }
         }
 
-        public void OnFileDownloadResume(string url, int if1, string if2)
+        public void OnFileDownloadResume(string url, int fileId, string tempDownloadFile)
         {
             if (m_OnFileDownloadResumeDelegate != null)
             {
-                m_OnFileDownloadResumeDelegate(url, if1, if2);
+                m_OnFileDownloadResumeDelegate(url, fileId, tempDownloadFile);
                 return;
             }
         }
