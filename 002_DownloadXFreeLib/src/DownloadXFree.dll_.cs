@@ -3,14 +3,14 @@
 namespace DownloadXFreeLib
 {
     /// <summary>
-    /// TypeLibType 4160 combines the FDual and FDispatchable flags. With no InterfaceType
-    /// attribute, the runtime treats this interface as dual and calls members through the vtable.
+    /// TypeLibType combines the FDual and FDispatchable flags. With no InterfaceType attribute,
+    /// the runtime treats this interface as dual and calls members through the vtable.
     /// So the declaration order must match the registered interface slot for slot. The DispIds are
     /// deliberately not in numeric order; sorting by them, or inserting, removing or moving a
     /// member, shifts every later slot and sends calls to the wrong method.
     /// </summary>
     [System.Runtime.InteropServices.ComImport()]
-    [System.Runtime.InteropServices.TypeLibType(((short)(4160)))]
+    [System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FDual | System.Runtime.InteropServices.TypeLibTypeFlags.FDispatchable)]
     [System.Runtime.InteropServices.Guid("3AA6EB5C-26F1-4B7F-A6FD-8CF4CBC60E1D")]
     public interface IDownloadX
     {
@@ -172,15 +172,15 @@ namespace DownloadXFreeLib
     }
     
     /// <summary>
-    /// InterfaceType 2 is InterfaceIsIDispatch, so the control raises these events through
+    /// InterfaceIsIDispatch means that the control raises these events through
     /// IDispatch::Invoke, and the DispId alone picks the method. Declaration order does not matter
     /// here. Each DispId and each parameter list must still match exactly what the control sends,
     /// or the event is never delivered.
     /// </summary>
     [System.Runtime.InteropServices.ComImport()]
-    [System.Runtime.InteropServices.InterfaceType(((short)(2)))]
+    [System.Runtime.InteropServices.InterfaceType(System.Runtime.InteropServices.ComInterfaceType.InterfaceIsIDispatch)]
     [System.Runtime.InteropServices.Guid("963CDCD4-3F96-4224-8F55-F6178A8D4E39")]
-    [System.Runtime.InteropServices.TypeLibType(((short)(4096)))]
+    [System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FDispatchable)]
     public interface _IDownloadXEvents
     {
         
@@ -257,7 +257,7 @@ namespace DownloadXFreeLib
     /// </summary>
     [System.Runtime.InteropServices.ComEventInterface(typeof(_IDownloadXEvents), typeof(_IDownloadXEvents_EventProvider))]
     [System.Runtime.InteropServices.ComVisibleAttribute(false)]
-    [System.Runtime.InteropServices.TypeLibType(((short)(16)))]
+    [System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FHidden)]
     public interface _IDownloadXEvents_Event
     {
         event _IDownloadXEvents_OnGetFileSizeLastModifiedEventHandler OnGetFileSizeLastModified;
