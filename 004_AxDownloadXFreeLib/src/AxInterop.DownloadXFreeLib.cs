@@ -356,8 +356,7 @@ namespace AxDownloadXFreeLib {
             if ((ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("Download", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = ocx.Download();
-            return retVal;
+            return ocx.Download();
         }
         
         public virtual void StopDownload() {
@@ -375,8 +374,7 @@ namespace AxDownloadXFreeLib {
             if ((ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("ResumeDownload", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = ocx.ResumeDownload();
-            return retVal;
+            return ocx.ResumeDownload();
         }
         
         /// <summary>
@@ -387,8 +385,7 @@ namespace AxDownloadXFreeLib {
             if ((ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetFileInfo", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string retVal = ocx.GetFileInfo(fileId, field);
-            return retVal;
+            return ocx.GetFileInfo(fileId, field);
         }
         
         /// <summary>
@@ -399,8 +396,7 @@ namespace AxDownloadXFreeLib {
             if ((ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetFileSegmentInfo", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string retVal = ocx.GetFileSegmentInfo(fileId, segmentIndex, field);
-            return retVal;
+            return ocx.GetFileSegmentInfo(fileId, segmentIndex, field);
         }
         
         /// <summary>
@@ -410,16 +406,14 @@ namespace AxDownloadXFreeLib {
             if ((ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("SetProxy", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = ocx.SetProxy(protocolId, proxyServer, proxyUserName, proxyPassword, method);
-            return retVal;
+            return ocx.SetProxy(protocolId, proxyServer, proxyUserName, proxyPassword, method);
         }
         
         public virtual string GetProxy(short protocolId, short field) {
             if ((ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetProxy", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string retVal = ocx.GetProxy(protocolId, field);
-            return retVal;
+            return ocx.GetProxy(protocolId, field);
         }
         
         public virtual void SetProgressBar(bool visible, int topMargin, int height) {
@@ -437,8 +431,7 @@ namespace AxDownloadXFreeLib {
             if ((ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetProgressBar", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = ocx.GetProgressBar(field);
-            return retVal;
+            return ocx.GetProgressBar(field);
         }
         
         /// <summary>
@@ -455,24 +448,21 @@ namespace AxDownloadXFreeLib {
             if ((ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetColumn", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string retVal = ocx.GetColumn(columnId, field);
-            return retVal;
+            return ocx.GetColumn(columnId, field);
         }
         
         public virtual int GetLastError() {
             if ((ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetLastError", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = ocx.GetLastError();
-            return retVal;
+            return ocx.GetLastError();
         }
         
         public virtual string GetLastErrorDesc() {
             if ((ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("GetLastErrorDesc", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string retVal = ocx.GetLastErrorDesc();
-            return retVal;
+            return ocx.GetLastErrorDesc();
         }
         
         /// <summary>
@@ -483,8 +473,7 @@ namespace AxDownloadXFreeLib {
             if ((ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("AddFile", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = ocx.AddFile(url, fileSize, savePath, segmentCount, referer, userName, password, options);
-            return retVal;
+            return ocx.AddFile(url, fileSize, savePath, segmentCount, referer, userName, password, options);
         }
         
         /// <summary>
@@ -494,16 +483,14 @@ namespace AxDownloadXFreeLib {
             if ((ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("RemoveFile", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = ocx.RemoveFile(fileId);
-            return retVal;
+            return ocx.RemoveFile(fileId);
         }
         
         public virtual bool ClearFiles() {
             if ((ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("ClearFiles", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = ocx.ClearFiles();
-            return retVal;
+            return ocx.ClearFiles();
         }
         
         /// <summary>
@@ -513,8 +500,7 @@ namespace AxDownloadXFreeLib {
             if ((ocx == null)) {
                 throw new AxHost.InvalidActiveXStateException("ClearDownloadSessionTempSubfolder", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = ocx.ClearDownloadSessionTempSubfolder();
-            return retVal;
+            return ocx.ClearDownloadSessionTempSubfolder();
         }
         
         /// <summary>
@@ -522,7 +508,6 @@ namespace AxDownloadXFreeLib {
         /// constructor fails and is ignored here.
         /// </summary>
         protected override void CreateSink() {
-            #pragma warning disable 0168
             try {
                 this.eventMulticaster = new AxDownloadXEventMulticaster(this);
                 // The cookie links the multicaster to the control's event connection point for
@@ -530,9 +515,8 @@ namespace AxDownloadXFreeLib {
                 // discarded, which leaves the events silent rather than throwing.
                 this.cookie = new AxHost.ConnectionPointCookie(this.ocx, this.eventMulticaster, typeof(DownloadXFreeLib._IDownloadXEvents));
             }
-            catch (System.Exception __ex) {
+            catch (System.Exception) {
             }
-            #pragma warning restore 0168
         }
         
         /// <summary>
@@ -540,16 +524,14 @@ namespace AxDownloadXFreeLib {
         /// again later with a new cookie.
         /// </summary>
         protected override void DetachSink() {
-            #pragma warning disable 0168
             try {
                 // Disconnect releases the event connection so the control no longer calls into the
                 // multicaster after the host detaches. If CreateSink never set a cookie, the null
                 // access is caught and ignored.
                 this.cookie.Disconnect();
             }
-            catch (System.Exception __ex) {
+            catch (System.Exception) {
             }
-            #pragma warning restore 0168
         }
         
         /// <summary>
@@ -558,16 +540,14 @@ namespace AxDownloadXFreeLib {
         /// exists.
         /// </summary>
         protected override void AttachInterfaces() {
-            #pragma warning disable 0168
             try {
                 // If the cast or GetOcx throws, the exception is discarded and ocx stays null, so
                 // every member that checks ocx then throws InvalidActiveXStateException instead of
                 // failing here.
                 this.ocx = ((DownloadXFreeLib.IDownloadX)(this.GetOcx()));
             }
-            catch (System.Exception __ex) {
+            catch (System.Exception) {
             }
-            #pragma warning restore 0168
         }
         
         public event AxDownloadXFreeLib._IDownloadXEvents_OnGetFileSizeLastModifiedEventHandler OnGetFileSizeLastModified;
